@@ -1,5 +1,3 @@
-Imports Ch11ValidNumberTextBox
-
 ''' <summary>
 ''' Puts the box on a form the way a host program does and validates the form's children,
 ''' which runs the same Validating path as focus leaving the box.
@@ -11,7 +9,6 @@ Public Class ValidNumberTextBoxTests
 			Dim ageTextBox As New ValidNumberTextBox()
 			AddHandler ageTextBox.invalidAge, Sub(message As String) messages.Add(message)
 			hostForm.Controls.Add(ageTextBox)
-			hostForm.Controls.Add(New Button())
 			hostForm.Show()
 			ageTextBox.Text = typed
 			Return hostForm.ValidateChildren()
