@@ -59,7 +59,7 @@ Public Class ValidNumberTextBox
 			e.Cancel = True
 		Else
 			' IsNumeric alone accepts text like "12.5"; TryParse also rejects that and values
-			' beyond Integer range, so the Parse calls below cannot throw.
+			' beyond Integer range.
 			If Not IsNumeric(Me.Text) OrElse Not Int32.TryParse(Me.Text, ageInteger) Then
 				'select the invalid text entry
 				Me.SelectAll()
@@ -67,11 +67,11 @@ Public Class ValidNumberTextBox
 				e.Cancel = True
 			Else
 				'confirm that the number is positive and less than the maximum age - if not, cancel validation
-				If Int32.Parse(Me.Text) < MinimumAge Then
+				If ageInteger < MinimumAge Then
 					RaiseEvent invalidAge("Age must be greater than 0.")
 					Me.SelectAll()
 					e.Cancel = True
-				ElseIf Int32.Parse(Me.Text) > MaximumAge Then
+				ElseIf ageInteger > MaximumAge Then
 					RaiseEvent invalidAge("Age must not exceed 120.")
 					'select the invalid text entry
 					Me.SelectAll()
